@@ -56,7 +56,7 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim flg As Boolean = True
         Dim str As String
-        Dim g As Long
+        Dim g As String
 
         ' Ticks every 1000 ms, so 5 counts give five seconds; in debug mode, 0.5 seconds.
         time_cnt -= 1
@@ -74,11 +74,11 @@ Public Class Form1
                     str = ans
                 End If
                 Dim ret As String = InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", str)
-                g = Long.Parse(ret)
+                g = Trim(ret)
 
-                ' Compares as numbers, so leading zeros are ignored: an answer of 7 matches the
-                ' sequence "07".
-                If CDbl(ans) = g Then
+                ' Compares as text, so every digit counts: an answer of 7 does not match the
+                ' sequence "07", nor 07 the sequence "7".
+                If g = ans Then
                     MsgBox("正解！", MsgBoxStyle.OKOnly, "　")
                     MsgBox("では次。", MsgBoxStyle.OKOnly, "　")
                     correct += 1

@@ -88,11 +88,10 @@ Public Class GameTests
         Assert.Equal(Game(p.Shown, 2), p.Log)
     End Sub
 
-    ' Form1 compares as numbers: an empty answer is a miss unless every digit so far is 0.
-    <Fact> Public Sub AnEmptyAnswerIsAMiss()
-        Dim p As New Player(Function(caption, shown) "")
+    ' A zero that the sequence lacks is a miss, though the number is the same.
+    <Fact> Public Sub AnExtraLeadingZeroIsAMiss()
+        Dim p As New Player(Function(caption, shown) "0" & shown)
         p.Play()
-        Assert.Matches("^0*[1-9]$", p.Shown)
-        Assert.Equal(Game(p.Shown, p.Shown.Length - 1), p.Log)
+        Assert.Equal(Game(p.Shown, 0), p.Log)
     End Sub
 End Class
