@@ -23,7 +23,6 @@ Public Class Form1
     End Sub
 
     Private Sub start_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles start.Click
-        Dim flag As Boolean = True
         MsgBox("[OK]をクリックするとすぐに始まります。", MsgBoxStyle.OKOnly, "Ready?")
         start.Visible = False
         ans = ""
@@ -31,7 +30,7 @@ Public Class Form1
         number_set()
         disp.Visible = True
         time_cnt = 5
-        If debug = flag Then
+        If debug Then
             Timer1.Interval = 100
         End If
         time.Text = CStr(time_cnt) + " sec."
@@ -54,7 +53,6 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim flg As Boolean = True
         Dim str As String
         Dim g As String
 
@@ -70,7 +68,7 @@ Public Class Form1
 
                 On Error Resume Next
 
-                If debug = flg Then
+                If debug Then
                     str = ans
                 End If
                 Dim ret As String = InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", str)
