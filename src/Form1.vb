@@ -54,7 +54,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim str As String
-        Dim g As String
+        Dim reply As String
 
         ' Ticks every 1000 ms, so 5 counts give five seconds; in debug mode, 0.5 seconds.
         time_cnt -= 1
@@ -71,12 +71,11 @@ Public Class Form1
                 If debug Then
                     str = ans
                 End If
-                Dim ret As String = InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", str)
-                g = Trim(ret)
+                reply = Trim(InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", str))
 
                 ' Compares as text, so every digit counts: an answer of 7 does not match the
                 ' sequence "07", nor 07 the sequence "7".
-                If g = ans Then
+                If reply = ans Then
                     MsgBox("正解！", MsgBoxStyle.OKOnly, "　")
                     MsgBox("では次。", MsgBoxStyle.OKOnly, "　")
                     correct += 1
