@@ -53,7 +53,7 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim str As String
+        Dim preset As String
         Dim reply As String
 
         ' Ticks every 1000 ms, so 5 counts give five seconds; in debug mode, 0.5 seconds.
@@ -69,9 +69,9 @@ Public Class Form1
                 On Error Resume Next
 
                 If debug Then
-                    str = ans
+                    preset = ans
                 End If
-                reply = Trim(InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", str))
+                reply = Trim(InputBox("半角の数字で入力してください。", CStr(correct + 1) + " 問目", preset))
 
                 ' Compares as text, so every digit counts: an answer of 7 does not match the
                 ' sequence "07", nor 07 the sequence "7".
